@@ -11,7 +11,7 @@ Public Class Form1
 
 
     'rectangle
-    Dim clr3%, clr2%, clr1%, ctrR = 3, x1%, y1%, x2%, y2%, i%
+    Dim ctrR = 3, clr3%, clr2%, clr1%, x1%, y1%, x2%, y2%, i%
     Dim stpN = 3
 
 
