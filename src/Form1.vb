@@ -112,7 +112,7 @@ Public Class Form1
             End If
             Dim pen1 As Pen = New Pen(Color.FromArgb(clr1, clr2, clr3))
             pnt(0).X = pnt(0).X + i
-            g1.DrawClosedCurve(pen, pnt)
+            g1.DrawClosedCurve(pen1, pnt)
         Next
         ' RotateTransform adds to g2's current transform, so each tick turns the drawing a further
         ' angN degrees on top of all earlier turns.

@@ -68,6 +68,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub RainbowCurvesRampInColour()
+        Using f = Start()
+            f.Timer1.Enabled = False
+            Tick(f)
+            Dim colours = Pixels(f.PictureBox1.Image).Where(Function(p) p <> 0).Select(Function(p) p And &HFFFFFF)
+            Assert.True(colours.Distinct().Count() > 1)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ColoursWrapWithinRange()
         Using f = Start()
             f.Timer1.Enabled = False
