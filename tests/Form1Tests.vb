@@ -8,10 +8,7 @@ Public Class Form1Tests
     Private Shared Function Start() As Form1
         Dim f As New Form1
         f.Show()
-        Dim until = DateTime.Now.AddSeconds(10)
-        Do Until f.Timer1.Enabled OrElse DateTime.Now > until
-            Application.DoEvents()
-        Loop
+        Pump(10000, Function() f.Timer1.Enabled)
         Return f
     End Function
 
@@ -23,9 +20,10 @@ Public Class Form1Tests
         Raise(f.Timer1, "OnTick", EventArgs.Empty)
     End Sub
 
-    Private Shared Sub Pump(ms As Integer)
+    ' Pumps the form's messages for ms milliseconds, or until done returns True.
+    Private Shared Sub Pump(ms As Integer, Optional done As Func(Of Boolean) = Nothing)
         Dim until = DateTime.Now.AddMilliseconds(ms)
-        Do Until DateTime.Now > until
+        Do Until (done IsNot Nothing AndAlso done()) OrElse DateTime.Now > until
             Application.DoEvents()
         Loop
     End Sub
