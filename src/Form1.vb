@@ -42,6 +42,7 @@ Public Class Form1
         btm3.MakeTransparent(Color.Black)
         btm4.MakeTransparent(Color.Black)
         g2.TranslateTransform(-200, -200)
+        RemoveHandler Me.Paint, AddressOf Form1_Paint
     End Sub
 
     Private Sub picturebox1_click(sender As Object, e As EventArgs) Handles PictureBox1.Click

@@ -42,6 +42,8 @@ Public Class Form1Tests
         Using f = Start()
             Assert.True(f.Timer1.Enabled)
             Assert.Same(f.PictureBox1, f.PictureBox2.Parent)
+            ' Repaints must not shift the spinning picture off its bitmap.
+            f.Refresh() : f.Refresh()
             Tick(f)
             Assert.Contains(Pixels(f.PictureBox1.Image), Function(p) p <> 0)
             Dim placeholder = Global.WindowsApplication89.My.Resources.warehouse.GetPixel(200, 200).ToArgb()
@@ -54,6 +56,7 @@ Public Class Form1Tests
         Using f = Start()
             Tick(f)
             Raise(f, "OnKeyPress", New KeyPressEventArgs("a"c))
+            f.Refresh()
             Assert.False(f.Timer1.Enabled)
             Dim before = Pixels(f.PictureBox1.Image)
             Pump(300)
