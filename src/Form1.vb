@@ -97,6 +97,7 @@ Public Class Form1
                 PictureBox1.Image = bmp1
             Next
         End If
+        pen.Dispose() : brush.Dispose()
         ''''rainbow
         clr1 = 0
         For i = r1 To 1200 Step dr
@@ -114,6 +115,7 @@ Public Class Form1
             Dim pen1 As Pen = New Pen(Color.FromArgb(clr1, clr2, clr3))
             pnt(0).X = pnt(0).X + i
             g1.DrawClosedCurve(pen1, pnt)
+            pen1.Dispose()
         Next
         ' RotateTransform adds to g2's current transform, so each tick turns the drawing a further
         ' angN degrees on top of all earlier turns.
