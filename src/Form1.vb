@@ -87,12 +87,12 @@ Public Class Form1
         If countN > 2000 Then countN = 0
         If countN < 1000 Then
             ' Every shape keeps the r2/r1 aspect; r1=250 and dr=5 give 191 nested outlines.
-            For i = r1 To 1200 Step dr '#3 (life, width, amount) 
+            For i = r1 To Rlimit Step dr '#3 (life, width, amount) 
                 g1.DrawRectangle(pen, x1, y1, i, i * r2 / r1)
                 PictureBox1.Image = bmp1
             Next
         Else
-            For i = r1 To 1200 Step dr '#3 (life, width, amount) 
+            For i = r1 To Rlimit Step dr '#3 (life, width, amount) 
                 g1.DrawEllipse(pen, x1, y1, i, i * r2 / r1)
                 PictureBox1.Image = bmp1
             Next
@@ -100,7 +100,7 @@ Public Class Form1
         pen.Dispose() : brush.Dispose()
         ''''rainbow
         clr1 = 0
-        For i = r1 To 1200 Step dr
+        For i = r1 To Rlimit Step dr
             clr1 = clr1 + 2
             ' Halving brings clr1 back within 0..255; 256 becomes 128.
             If clr1 > 255 Then
