@@ -1,8 +1,6 @@
 Namespace My.Resources
 
-    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
-     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(), _
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
     Friend Module Resources
 
